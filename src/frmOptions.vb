@@ -4,6 +4,47 @@
 ''' </summary>
 Public Class frmOptions
     ''' <summary>
+    ''' Shows the stored values. A control set here raises its handler, which stores the same value.
+    ''' </summary>
+    Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' --- Startup
+        chkEnableOnStartup.Checked = My.Settings.EnableOnStartup
+        chkStartMinimized.Checked = My.Settings.StartMinimized
+        chkStartCsvFile.Checked = My.Settings.CsvOnStartup
+        chkOpenSerialOnStartup.Checked = My.Settings.OpenSerialOnStartup
+        chkOpenEthernetOnStartup.Checked = My.Settings.OpenEthernetOnStartup
+
+        ' --- Connections
+        chkSerialPort.Checked = My.Settings.ConnectViaSerialPort
+        pnlSerialPortOptions.Enabled = My.Settings.ConnectViaSerialPort
+        cboSerialPorts.Items.AddRange(IO.Ports.SerialPort.GetPortNames())
+        cboSerialPorts.Text = My.Settings.SerialPort
+        chkEthernet.Checked = My.Settings.ConnectViaEthernet
+        pnlEthernetOptions.Enabled = My.Settings.ConnectViaEthernet
+        txtEcmTcpPort.Text = CStr(My.Settings.EcmTcpPort)
+        txtEthernetTimeout.Text = CStr(My.Settings.EthernetTimeout)
+
+        ' --- Outputs
+        txtRemoteUdpPort.Text = My.Settings.RemoteUdpPort
+        txtCsvPath.Text = My.Settings.CsvPath
+        ChkDebugOn.Checked = My.Settings.DebugOn
+        pnlDebugLevel.Visible = My.Settings.DebugOn
+        Dim radLevels() As RadioButton = {radFew, radMore, radAll}
+        radLevels(My.Settings.DebugLevel).Checked = True
+
+        ' --- ECMs
+        Dim chkEnabled() As CheckBox = {chkEcm1Enabled, chkEcm2Enabled, chkEcm3Enabled, chkEcm4Enabled, chkEcm5Enabled}
+        Dim cboUsesSerialPort() As ComboBox = {cboEcm1UsesSerialPort, cboEcm2UsesSerialPort, cboEcm3UsesSerialPort, cboEcm4UsesSerialPort, cboEcm5UsesSerialPort}
+        Dim txtSerialNumber() As TextBox = {txtEcm1SerialNumber, txtEcm2SerialNumber, txtEcm3SerialNumber, txtEcm4SerialNumber, txtEcm5SerialNumber}
+        For iEcm As Integer = 0 To 4
+            cboUsesSerialPort(iEcm).SelectedIndex = If(Ecms(iEcm).UsesSerialPort, 0, 1)
+            txtSerialNumber(iEcm).Text = Ecms(iEcm).SerialNumber.ToString("0000000000")
+            chkEnabled(iEcm).Checked = Ecms(iEcm).Enabled
+        Next
+
+    End Sub
+
+    ''' <summary>
     ''' The form has no control box, so this button is the only way to dismiss it. Hiding keeps the
     ''' instance and its control values for the next showing.
     ''' </summary>
@@ -21,6 +62,12 @@ Public Class frmOptions
 
     Private Sub chkStartMinimized_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkStartMinimized.CheckedChanged
         My.Settings.StartMinimized = chkStartMinimized.Checked
+        My.Settings.Save()
+
+    End Sub
+
+    Private Sub cboSerialPorts_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSerialPorts.TextChanged
+        My.Settings.SerialPort = cboSerialPorts.Text
         My.Settings.Save()
 
     End Sub

@@ -25,19 +25,6 @@ Public Class frmMain
         Public LastData As DateTime = Now
     End Class
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        btnOpenSerialPort.Enabled = My.Settings.ConnectViaSerialPort
-        btnOpenEthernetPort.Enabled = My.Settings.ConnectViaEthernet
-
-        ' --- Startup choices
-        If My.Settings.StartMinimized Then Me.WindowState = FormWindowState.Minimized
-        If My.Settings.OpenSerialOnStartup And My.Settings.ConnectViaSerialPort Then OpenSerialPort()
-        If My.Settings.OpenEthernetOnStartup And My.Settings.ConnectViaEthernet Then OpenEthernetPort()
-        If My.Settings.EnableOnStartup Then EnableBroadcast()
-        If My.Settings.CsvOnStartup Then EnableCsvFile()
-
-    End Sub
-
     Private Sub btnOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOptions.Click
         frmOptions.Show()
 

@@ -17,8 +17,7 @@ Public Module modMain
     End Sub
 
     ''' <summary>
-    ''' Creates the main window and loads the ECMs and the CSV file name. The main window's Load
-    ''' handler carries out the startup choices.
+    ''' Creates the main window, loads the ECMs and the CSV file name, and carries out the startup choices.
     ''' </summary>
     Public Sub Startup()
         M = New frmMain
@@ -29,6 +28,17 @@ Public Module modMain
         If CsvFileName = "" Then CsvFileName = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         If CsvFileName.Substring(CsvFileName.Length - 1, 1) <> "\" Then CsvFileName = CsvFileName + "\"
         CsvFileName += "tenEcmCsvLogger.csv"
+
+        ' --- The Open buttons follow the connection settings
+        M.btnOpenSerialPort.Enabled = My.Settings.ConnectViaSerialPort
+        M.btnOpenEthernetPort.Enabled = My.Settings.ConnectViaEthernet
+
+        ' --- Startup choices
+        If My.Settings.StartMinimized Then M.WindowState = FormWindowState.Minimized
+        If My.Settings.OpenSerialOnStartup And My.Settings.ConnectViaSerialPort Then M.OpenSerialPort()
+        If My.Settings.OpenEthernetOnStartup And My.Settings.ConnectViaEthernet Then M.OpenEthernetPort()
+        If My.Settings.EnableOnStartup Then M.EnableBroadcast()
+        If My.Settings.CsvOnStartup Then M.EnableCsvFile()
 
     End Sub
 

@@ -126,8 +126,9 @@ Public Class frmOptions
         ' --- Browse in the CSV Path
         fbdCsvPath.SelectedPath = txtCsvPath.Text
         ' The dialog result is not checked. On Cancel, SelectedPath keeps the value set above, so
-        ' the current folder is saved again.
+        ' the current folder is saved again; an empty path changes nothing.
         fbdCsvPath.ShowDialog()
+        If fbdCsvPath.SelectedPath = "" Then Exit Sub
 
         ' --- Save the path
         txtCsvPath.Text = fbdCsvPath.SelectedPath
@@ -157,8 +158,13 @@ Public Class frmOptions
     Private Sub btnEcmTcpPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEcmTcpPort.Click
 
         ' --- Change the ECM TCP Socket Port
-        My.Settings.EcmTcpPort = CInt(txtEcmTcpPort.Text)
-        My.Settings.Save()
+        Try
+            My.Settings.EcmTcpPort = CInt(txtEcmTcpPort.Text)
+            My.Settings.Save()
+        Catch ex As Exception
+            ' If it fails, don't change it, and show the stored port again
+            txtEcmTcpPort.Text = CStr(My.Settings.EcmTcpPort)
+        End Try
 
     End Sub
 

@@ -66,13 +66,16 @@ Public Class OptionsTests
         M.btnEnableCsvFile.PerformClick()
         Dim Options As frmOptions = OpenOptions()
 
-        ' --- Close the folder dialog as soon as it shows; it keeps the folder it started at
-        Options.txtCsvPath.Text = sFolder
-        Using Closer As New Timer With {.Interval = 300}
-            AddHandler Closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(Form) Not TypeOf Form Is frmMain And Not TypeOf Form Is frmOptions).ToList.ForEach(Sub(Form) Form.Close())
-            Closer.Start()
-            Options.btnCsvPathBrowse.PerformClick()
-        End Using
+        ' --- Close the folder dialog as soon as it shows; it keeps the folder it started at, and
+        ' --- an empty one then changes nothing
+        For Each sPath As String In {sFolder, ""}
+            Options.txtCsvPath.Text = sPath
+            Using Closer As New Timer With {.Interval = 300}
+                AddHandler Closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(Form) Not TypeOf Form Is frmMain And Not TypeOf Form Is frmOptions).ToList.ForEach(Sub(Form) Form.Close())
+                Closer.Start()
+                Options.btnCsvPathBrowse.PerformClick()
+            End Using
+        Next
 
         Assert.Equal(sFolder, Settings.CsvPath)
         Assert.Equal(sFolder + "\tenEcmCsvLogger.csv", CsvFileName)
@@ -91,6 +94,10 @@ Public Class OptionsTests
         Assert.Equal(8123, Settings.EcmTcpPort)
         Assert.Equal(30, Settings.EthernetTimeout)
 
+        Options.txtEcmTcpPort.Text = "soon"
+        Options.btnEcmTcpPort.PerformClick()
+        Assert.Equal("8123", Options.txtEcmTcpPort.Text)
+        Assert.Equal(8123, Settings.EcmTcpPort)
         Options.txtEthernetTimeout.Text = "soon"
         Options.btnEthernetTimeout.PerformClick()
         Assert.Equal("30", Options.txtEthernetTimeout.Text)
